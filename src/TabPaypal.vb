@@ -20,6 +20,26 @@ Public Class TabPaypal
 
     Private DoubleRegexValidation As Regex
 
+    Public Sub New(ByVal objmanage As OBJPaypal, ByVal obj As LMHypKernelWrp10.CLMObject)
+        InitializeComponent()
+
+        m_paypal = objmanage
+
+        m_objwrp = obj
+    End Sub
+
+    Public Sub Init()
+        m_objwrp.GetKernel(m_kernel)
+
+        ' A price is digits with at most one point, or nothing: what filterPriceString leaves
+        ' unchanged.
+        DoubleRegexValidation = New Regex("^[0-9]*\.?[0-9]*\z")
+
+        FillPaypalTab()
+
+        m_blnInitDone = True
+    End Sub
+
     Public Sub Reset(ByVal objmanage As OBJPaypal, ByVal obj As LMHypKernelWrp10.CLMObject)
 
 
