@@ -1,5 +1,6 @@
 Public Class PlaceAndDrawTests
     Private Shared ReadOnly Blank As Integer = Drawing.Color.FromArgb(224, 224, 224).ToArgb()
+    Private Shared ReadOnly White As Integer = Drawing.Color.White.ToArgb()
 
     ' Draws with the given painter on a white canvas and gives it back.
     Private Function Canvas(ByVal paint As Action(Of Drawing.Graphics), ByVal w As Integer, ByVal h As Integer) As Drawing.Bitmap
@@ -38,17 +39,17 @@ Public Class PlaceAndDrawTests
         Dim bmp = Canvas(Sub(g) b.Draw(g, 10, 10, 200, 50), 220, 70)
         Assert.Equal(Blank, bmp.GetPixel(15, 15).ToArgb())
         Assert.Equal(Blank, bmp.GetPixel(200, 55).ToArgb())
-        Assert.Equal(Drawing.Color.White.ToArgb(), bmp.GetPixel(5, 5).ToArgb())
+        Assert.Equal(White, bmp.GetPixel(5, 5).ToArgb())
     End Sub
 
     <Fact>
     Public Sub FullWidthMobileDrawCentresTheImageAtItsNaturalWidth()
         Dim b = NewButton("EN", True, 1)
         Dim bmp = Canvas(Sub(g) b.Draw(g, 0, 0, 307, 26), 307, 26)
-        Assert.Equal(Drawing.Color.White.ToArgb(), bmp.GetPixel(95, 13).ToArgb())
+        Assert.Equal(White, bmp.GetPixel(95, 13).ToArgb())
         Assert.Equal(Blank, bmp.GetPixel(105, 13).ToArgb())
         Assert.Equal(Blank, bmp.GetPixel(200, 13).ToArgb())
-        Assert.Equal(Drawing.Color.White.ToArgb(), bmp.GetPixel(212, 13).ToArgb())
+        Assert.Equal(White, bmp.GetPixel(212, 13).ToArgb())
     End Sub
 
     <Fact>
@@ -57,10 +58,10 @@ Public Class PlaceAndDrawTests
         b.m_objectwrp.w = 100
         b.m_objectwrp.h = 50
         Dim bmp = Canvas(Sub(g) b.DrawThumbnail(g, 60, 60), 60, 60)
-        Assert.Equal(Drawing.Color.White.ToArgb(), bmp.GetPixel(30, 10).ToArgb())
+        Assert.Equal(White, bmp.GetPixel(30, 10).ToArgb())
         Assert.Equal(Blank, bmp.GetPixel(30, 30).ToArgb())
         Assert.Equal(Blank, bmp.GetPixel(1, 30).ToArgb())
-        Assert.Equal(Drawing.Color.White.ToArgb(), bmp.GetPixel(30, 50).ToArgb())
+        Assert.Equal(White, bmp.GetPixel(30, 50).ToArgb())
     End Sub
 
     <Fact>
