@@ -56,7 +56,7 @@ Public Class OBJPaypal
             Me.m_objectwrp.margin_top = 3
             Me.m_objectwrp.margin_bottom = 3
             Me.m_objectwrp.margin_left = 0
-            Me.m_objectwrp.margin_left = 0
+            Me.m_objectwrp.margin_right = 0
         End If
     End Sub
 

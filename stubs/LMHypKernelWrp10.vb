@@ -41,7 +41,7 @@ Namespace LMHypKernelWrp10
         ' 1 = full width.
         Public IsFullWidth As Integer
         Public IsCanBeParent As Boolean = True
-        Public floating, margin_top, margin_bottom, margin_left As Integer
+        Public floating, margin_top, margin_bottom, margin_left, margin_right As Integer
         ' The events that the host gives this object.
         Public EventsName() As String = {}
         Public EventsDescription() As String = {}

@@ -28,9 +28,11 @@ Public Class PlaceAndDrawTests
 
     <Fact>
     Public Sub MobileLayoutButtonFloatsWithNoChildren()
-        Dim o = NewButton("EN", True).m_objectwrp
+        Dim o As New LMHypKernelWrp10.CLMObject(New LMHypKernelWrp10.CLMKernel With {.isjQueryMobileVersion = True}) With {.margin_left = 8, .margin_right = 8}
+        Dim b As New OBJPaypal
+        b.Init(o)
         Assert.False(o.IsCanBeParent)
-        Assert.Equal({1, 3, 3}, {o.floating, o.margin_top, o.margin_bottom})
+        Assert.Equal({1, 3, 3, 0, 0}, {o.floating, o.margin_top, o.margin_bottom, o.margin_left, o.margin_right})
     End Sub
 
     <Fact>
