@@ -160,6 +160,9 @@ Public Class OBJPaypal
             m_currency = -1
 
             fio.LoadStringW(m_email)
+            If m_email = "NULL" Then
+                m_email = ""
+            End If
             Dim avant_pos As Integer = fio.Tell()
             fio.LoadStringW(m_productname)
             ' A "}" here means the record ended after the email, so the closing marker of "Paypal
@@ -173,9 +176,6 @@ Public Class OBJPaypal
             End If
             fio.LoadStringW(m_productprice)
 
-            If m_email = "NULL" Then
-                m_email = ""
-            End If
             If m_productname = "NULL" Then
                 m_productname = ""
             End If

@@ -56,6 +56,10 @@ Public Class SaveLoadTests
         Dim rest As String = Nothing
         fio.LoadStringW(rest)
         Assert.Equal("}", rest)
+
+        ' An e-mail saved as "NULL" is empty there too.
+        Assert.True(b.Load(FileOf("2 -1 0 CAD", "NULL", "}")))
+        Assert.Equal("", b.m_email)
     End Sub
 
     <Fact>
