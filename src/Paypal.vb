@@ -193,9 +193,7 @@ Public Class OBJPaypal
 
 
     Public Overrides Function SetPageMarkerTag() As String
-        Dim contents As String
-        contents = "Paypal {"
-        Return contents
+        Return "Paypal {"
     End Function
 
     Public Overrides Function Save(ByVal fio As KernFileIO.KernFileIO) As Boolean
@@ -289,8 +287,7 @@ Public Class OBJPaypal
             Dim cssright As String
             cssright = strCSSObj.Substring(pos2 + "px;".Length)
 
-            Dim newcssobj = cssleft + "width:100%;" + cssright
-            strCSSObj = newcssobj
+            strCSSObj = cssleft + "width:100%;" + cssright
         End If
 
         MyBase.ExportCSSObject(fio, strCSSObj, strCSSFrame, userid, zindex, visible, x, y, w, h)
@@ -440,8 +437,7 @@ Public Class OBJPaypal
 
 
     Public Overrides Function GetPresetName() As String
-        Dim s As String = "Paypal"
-        Return s
+        Return "Paypal"
     End Function
 
     Public Overrides Function GetPropertyClass() As Object
@@ -497,8 +493,7 @@ Public Class OBJPaypal
     End Sub
 
     Public Overrides Function WantLink() As Integer
-        Dim w As Integer = 0
-        Return w
+        Return 0
     End Function
 
 
