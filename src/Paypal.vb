@@ -101,13 +101,13 @@ Public Class OBJPaypal
         ' is Nothing and reading its size throws.
         Select Case m_buttype
             Case ButType.BuyNow
-                m_buttype = 0
+                m_buttype = ButType.BuyNow
                 bmp = m_bmpBuyNow
             Case ButType.AddToCart
-                m_buttype = 1
+                m_buttype = ButType.AddToCart
                 bmp = m_bmpAddToCart
             Case ButType.ViewCart
-                m_buttype = 2
+                m_buttype = ButType.ViewCart
                 bmp = m_bmpViewCart
         End Select
 

@@ -83,11 +83,11 @@ Public Class TabPaypal
         ' Any type other than 0 or 1 shows as the third choice with the product fields disabled;
         ' only type 0 allows buying more than one.
         Select Case m_paypal.m_buttype
-            Case 0
+            Case OBJPaypal.ButType.BuyNow
                 PanelProduct.Enabled = True
                 ComboButType.SelectedIndex = 0
                 CheckMoreThanOne.Enabled = True
-            Case 1
+            Case OBJPaypal.ButType.AddToCart
                 PanelProduct.Enabled = True
                 ComboButType.SelectedIndex = 1
                 CheckMoreThanOne.Enabled = False
@@ -136,16 +136,16 @@ Public Class TabPaypal
         m_kernel.PushUndoModifyObject(m_objwrp, False)
         Select Case ComboButType.SelectedIndex
             Case 0
-                m_paypal.m_buttype = 0
+                m_paypal.m_buttype = OBJPaypal.ButType.BuyNow
                 PanelProduct.Enabled = True
                 CheckMoreThanOne.Enabled = True
             Case 1
-                m_paypal.m_buttype = 1
+                m_paypal.m_buttype = OBJPaypal.ButType.AddToCart
                 PanelProduct.Enabled = True
                 CheckMoreThanOne.Enabled = False
             Case 2
                 'E la nuova
-                m_paypal.m_buttype = 2
+                m_paypal.m_buttype = OBJPaypal.ButType.ViewCart
                 PanelProduct.Enabled = False
                 CheckMoreThanOne.Enabled = False
         End Select
