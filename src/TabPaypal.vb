@@ -100,13 +100,13 @@ Public Class TabPaypal
         TextProductName.Text = m_paypal.m_productname
         TextProductPrice.Text = m_paypal.m_productprice
 
-        For deHCur As Integer = 0 To ComboCurrency.Items.Count - 1
+        For curIndex As Integer = 0 To ComboCurrency.Items.Count - 1
             Dim strCur As String
-            strCur = ComboCurrency.Items(deHCur).ToString()
+            strCur = ComboCurrency.Items(curIndex).ToString()
             ' The currency is matched by its "(code)" text; if no item matches, the current
             ' selection is left as it is.
             If strCur.IndexOf("(" + m_paypal.m_currencystr + ")") >= 0 Then
-                ComboCurrency.SelectedIndex = deHCur
+                ComboCurrency.SelectedIndex = curIndex
                 Exit For
             End If
         Next
