@@ -80,8 +80,8 @@ Public Class TabPaypal
 
     Private Sub FillPaypalTab()
 
-        ' Any type other than 0 or 1 shows as the third choice with the product fields disabled;
-        ' only type 0 allows buying more than one.
+        ' Any type other than buy now or add to cart shows as the third choice with the product
+        ' fields disabled; only buy now allows buying more than one.
         Select Case m_paypal.m_buttype
             Case OBJPaypal.ButType.BuyNow
                 PanelProduct.Enabled = True
